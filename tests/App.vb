@@ -1,0 +1,84 @@
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the program once, through its own Main, on a thread of its own, and runs each test's
+''' steps on that thread, where My.Forms holds the program's windows.
+''' </summary>
+Public Module App
+    Private ReadOnly Home As String = Environment.GetEnvironmentVariable("HOME")
+    Private mainWindow As Form
+
+    Public ReadOnly Documents As String = Path.Combine(Home, "Windows_Media_Player_Plus")
+
+    Private Sub Start()
+        If Not Home.EndsWith("WindowsMediaPlayerPlus.Tests") Then Throw New InvalidOperationException("HOME must be the tests' own (test.runsettings)")
+        If Directory.Exists(Home) Then Directory.Delete(Home, True)
+        Directory.CreateDirectory(Home)
+        Dim program As New Thread(Sub() Global.Windows_Media_Player_Plus.My.MyApplication.Main(New String() {}))
+        program.SetApartmentState(ApartmentState.STA)
+        program.IsBackground = True
+        program.Start()
+        Dim deadline = Date.Now.AddSeconds(60)
+        While mainWindow Is Nothing
+            If Date.Now > deadline Then Throw New TimeoutException("the main window didn't show (is the program already running?)")
+            Thread.Sleep(50)
+            mainWindow = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible)
+        End While
+    End Sub
+
+    Public Sub OnUi(ByVal steps As Action)
+        If mainWindow Is Nothing Then Start()
+        Dim failure As ExceptionDispatchInfo = Nothing
+        mainWindow.Invoke(Sub()
+                              Try
+                                  steps()
+                              Catch ex As Exception
+                                  failure = ExceptionDispatchInfo.Capture(ex)
+                              End Try
+                          End Sub)
+        If failure IsNot Nothing Then failure.Throw()
+    End Sub
+
+    ''' <summary>
+    ''' Runs steps while answer handles the modal window that they open; returns that window, or
+    ''' Nothing when none opened. Call it on the program's thread.
+    ''' </summary>
+    Public Function WithDialog(ByVal steps As Action, ByVal answer As Action(Of Form)) As Form
+        Dim dialog As Form = Nothing
+        Dim watch As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler watch.Tick, Sub()
+                                   dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.Visible)
+                                   If dialog IsNot Nothing Then
+                                       watch.Stop()
+                                       answer(dialog)
+                                   End If
+                               End Sub
+        watch.Start()
+        steps()
+        watch.Dispose()
+        Return dialog
+    End Function
+
+    Public Sub ClickButton(ByVal dialog As Form, ByVal text As String)
+        Dim found = AllControls(dialog).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = text)
+        found.PerformClick()
+    End Sub
+
+    Public Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
+    ''' <summary>The text of a message box, which Mono's MessageBox keeps in a field of its own.</summary>
+    Public Function Message(ByVal box As Form) As String
+        Return CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box))
+    End Function
+
+    ''' <summary>Raises a control's event as a user's action would, through its protected On method.</summary>
+    Public Sub Raise(ByVal target As Control, ByVal onMethod As String, ByVal args As EventArgs)
+        target.GetType().GetMethod(onMethod, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
+    End Sub
+End Module
