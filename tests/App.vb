@@ -82,3 +82,25 @@ Public Module App
         target.GetType().GetMethod(onMethod, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
     End Sub
 End Module
+
+Public Module Explorer
+    ''' <summary>
+    ''' Runs steps with an explorer.exe first on PATH that writes down its arguments, one a line,
+    ''' and returns them.
+    ''' </summary>
+    Public Function ExplorerArguments(ByVal steps As Action) As String()
+        Dim folder = Path.Combine(Documents, "..", "bin")
+        Dim said = Path.Combine(folder, "said.txt")
+        Directory.CreateDirectory(folder)
+        File.Delete(said)
+        File.WriteAllText(Path.Combine(folder, "explorer.exe"), "#!/bin/sh" & vbLf & "printf '%s\n' ""$@"" > """ & said & ".part"" && mv """ & said & ".part"" """ & said & """" & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(folder, "explorer.exe")).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", folder & ":" & Environment.GetEnvironmentVariable("PATH"))
+        steps()
+        Dim deadline = Date.Now.AddSeconds(10)
+        While Not File.Exists(said) AndAlso Date.Now < deadline
+            Threading.Thread.Sleep(50)
+        End While
+        Return File.ReadAllLines(said)
+    End Function
+End Module
