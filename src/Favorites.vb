@@ -115,7 +115,7 @@ Public Class Favorites
     Private Sub DeleteAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteAllToolStripMenuItem.Click
         Dim iResult As DialogResult = MessageBox.Show("Deleting: All items " & vbNewLine & "Are you sure?", "Deleting", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If iResult = DialogResult.Yes Then
-            For Each lvitem As ListViewItem In ListView1.Items
+            For Each lvitem As ListViewItem In ListView1.Items.Cast(Of ListViewItem).ToArray()
                 ListView1.Items.RemoveAt(lvitem.Index)
             Next
         End If
@@ -142,6 +142,16 @@ Public Class Favorites
 
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Closing only hides the window, so its rows stay listed while the program runs.
+    ''' </summary>
+    Private Sub Favorites_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Hide()
+        End If
     End Sub
 
     Private Sub ChangeSelectedRatingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeSelectedRatingToolStripMenuItem.Click

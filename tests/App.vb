@@ -9,12 +9,12 @@ Imports System.Threading
 ''' steps on that thread, where My.Forms holds the program's windows.
 ''' </summary>
 Public Module App
-    Private ReadOnly Home As String = Environment.GetEnvironmentVariable("HOME")
-    Private mainWindow As Form
+    Public ReadOnly Home As String = Environment.GetEnvironmentVariable("HOME")
+    Private ReadOnly mainWindow As New Lazy(Of Form)(AddressOf Start)
 
     Public ReadOnly Documents As String = Path.Combine(Home, "Windows_Media_Player_Plus")
 
-    Private Sub Start()
+    Private Function Start() As Form
         If Not Home.EndsWith("WindowsMediaPlayerPlus.Tests") Then Throw New InvalidOperationException("HOME must be the tests' own (test.runsettings)")
         If Directory.Exists(Home) Then Directory.Delete(Home, True)
         Directory.CreateDirectory(Home)
@@ -23,23 +23,23 @@ Public Module App
         program.IsBackground = True
         program.Start()
         Dim deadline = Date.Now.AddSeconds(60)
-        While mainWindow Is Nothing
-            If Date.Now > deadline Then Throw New TimeoutException("the main window didn't show (is the program already running?)")
+        While Date.Now < deadline
             Thread.Sleep(50)
-            mainWindow = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible)
+            Dim shown = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible)
+            If shown IsNot Nothing Then Return shown
         End While
-    End Sub
+        Throw New TimeoutException("the main window didn't show (is the program already running?)")
+    End Function
 
     Public Sub OnUi(ByVal steps As Action)
-        If mainWindow Is Nothing Then Start()
         Dim failure As ExceptionDispatchInfo = Nothing
-        mainWindow.Invoke(Sub()
-                              Try
-                                  steps()
-                              Catch ex As Exception
-                                  failure = ExceptionDispatchInfo.Capture(ex)
-                              End Try
-                          End Sub)
+        mainWindow.Value.Invoke(Sub()
+                                    Try
+                                        steps()
+                                    Catch ex As Exception
+                                        failure = ExceptionDispatchInfo.Capture(ex)
+                                    End Try
+                                End Sub)
         If failure IsNot Nothing Then failure.Throw()
     End Sub
 
@@ -89,7 +89,7 @@ Public Module Explorer
     ''' and returns them.
     ''' </summary>
     Public Function ExplorerArguments(ByVal steps As Action) As String()
-        Dim folder = Path.Combine(Documents, "..", "bin")
+        Dim folder = Path.Combine(Home, "bin")
         Dim said = Path.Combine(folder, "said.txt")
         Directory.CreateDirectory(folder)
         File.Delete(said)

@@ -1,7 +1,7 @@
 ''' <summary>The Playlist window (Form2), opened from the main window's menu as a user opens it.</summary>
 Public Class PlaylistTests
 
-    Private Shared ReadOnly Music As String = Path.Combine(Documents, "..", "Music")
+    Private Shared ReadOnly Music As String = Path.Combine(Home, "Music")
 
     ''' <summary>A fresh Playlist window over no lists, with the default list names.</summary>
     Private Shared Function OpenPlaylist() As Windows_Media_Player_Plus.Form2
@@ -14,7 +14,7 @@ Public Class PlaylistTests
 
     Private Shared Function MediaFile(ByVal name As String) As String
         Directory.CreateDirectory(Music)
-        Dim file = Path.GetFullPath(Path.Combine(Music, name))
+        Dim file = Path.Combine(Music, name)
         IO.File.WriteAllText(file, "")
         Return file
     End Function
