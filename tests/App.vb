@@ -31,6 +31,14 @@ Public Module App
         Throw New TimeoutException("the main window didn't show (is the program already running?)")
     End Function
 
+    ''' <summary>An empty media file of the given name.</summary>
+    Public Function MediaFile(ByVal name As String) As String
+        Dim file = Path.Combine(Home, "Music", name)
+        Directory.CreateDirectory(Path.GetDirectoryName(file))
+        IO.File.WriteAllText(file, "")
+        Return file
+    End Function
+
     Public Sub OnUi(ByVal steps As Action)
         Dim failure As ExceptionDispatchInfo = Nothing
         mainWindow.Value.Invoke(Sub()

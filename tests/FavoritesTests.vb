@@ -1,15 +1,6 @@
 ''' <summary>The Favorites window and the Rating dialog, fed and opened from the main window.</summary>
 Public Class FavoritesTests
 
-    Private Shared ReadOnly Music As String = Path.Combine(Home, "Favorites")
-
-    Private Shared Function MediaFile(ByVal name As String) As String
-        Directory.CreateDirectory(Music)
-        Dim file = Path.Combine(Music, name)
-        IO.File.WriteAllText(file, "")
-        Return file
-    End Function
-
     ''' <summary>Puts one entry in the main window's queue and plays it.</summary>
     Private Shared Sub Queue(ByVal title As String, ByVal file As String)
         Dim main = Player.Forms.Form1

@@ -1,8 +1,6 @@
 ''' <summary>The Playlist window (Form2), opened from the main window's menu as a user opens it.</summary>
 Public Class PlaylistTests
 
-    Private Shared ReadOnly Music As String = Path.Combine(Home, "Music")
-
     ''' <summary>A fresh Playlist window over no lists, with the default list names.</summary>
     Private Shared Function OpenPlaylist() As Windows_Media_Player_Plus.Form2
         Player.Forms.Form2.Close()
@@ -10,13 +8,6 @@ Public Class PlaylistTests
         Player.Settings.Reset()
         Player.Forms.Form1.PlaylistToolStripMenuItem.PerformClick()
         Return Player.Forms.Form2
-    End Function
-
-    Private Shared Function MediaFile(ByVal name As String) As String
-        Directory.CreateDirectory(Music)
-        Dim file = Path.Combine(Music, name)
-        IO.File.WriteAllText(file, "")
-        Return file
     End Function
 
     Private Shared Function ListFile(ParamArray parts As String()) As String()
