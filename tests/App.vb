@@ -39,6 +39,14 @@ Public Module App
         Return file
     End Function
 
+    ''' <summary>The main window's queue holds these titles and files, and the player has the first.</summary>
+    Public Sub AssertQueue(ByVal titles As String(), ByVal files As String())
+        Dim main = Global.Windows_Media_Player_Plus.My.Forms.Form1
+        Assert.Equal(titles, main.ListBox1.Items.Cast(Of String))
+        Assert.Equal(files, main.Listbox3.Items.Cast(Of String))
+        Assert.Equal(files(0), main.AxWindowsMediaPlayer1.URL)
+    End Sub
+
     Public Sub OnUi(ByVal steps As Action)
         Dim failure As ExceptionDispatchInfo = Nothing
         mainWindow.Value.Invoke(Sub()

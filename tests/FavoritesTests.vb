@@ -78,10 +78,7 @@ Public Class FavoritesTests
                  Dim one = MediaFile("one.mp3"), two = MediaFile("two.mp3")
                  Dim form = FavoritesOf(one, two)
                  form.AddToToolStripMenuItem.PerformClick()
-                 Dim main = Player.Forms.Form1
-                 Assert.Equal({"one", "two"}, main.ListBox1.Items.Cast(Of String))
-                 Assert.Equal({one, two}, main.Listbox3.Items.Cast(Of String))
-                 Assert.Equal(one, main.AxWindowsMediaPlayer1.URL)
+                 AssertQueue({"one", "two"}, {one, two})
              End Sub)
     End Sub
 

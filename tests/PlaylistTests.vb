@@ -213,17 +213,13 @@ Public Class PlaylistTests
                  Dim song = MediaFile("song.mp3"), gone = MediaFile("gone.mp3")
                  Dim form = PlaylistOf(song, gone)
                  IO.File.Delete(gone)
-                 Dim main = Player.Forms.Form1
                  form.lstFiles.Items(0).Selected = True
                  Raise(form.lstFiles, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
-                 Assert.Equal({"song"}, main.ListBox1.Items.Cast(Of String))
-                 Assert.Equal({song}, main.Listbox3.Items.Cast(Of String))
-                 Assert.Equal(song, main.AxWindowsMediaPlayer1.URL)
+                 AssertQueue({"song"}, {song})
                  form.lstFiles.Items(1).Selected = True
                  Dim box = WithDialog(Sub() form.PlaySelectedToolStripMenuItem.PerformClick(), Sub(d) ClickButton(d, "OK"))
                  Assert.Equal("File doesn't exists.", Message(box))
-                 Assert.Equal({"song"}, main.ListBox1.Items.Cast(Of String))
-                 Assert.Equal(song, main.AxWindowsMediaPlayer1.URL)
+                 AssertQueue({"song"}, {song})
              End Sub)
     End Sub
 
@@ -233,10 +229,7 @@ Public Class PlaylistTests
                  Dim one = MediaFile("one.mp3"), two = MediaFile("two.mp3")
                  Dim form = PlaylistOf(one, two)
                  form.ToolStripButton7.PerformClick()
-                 Dim main = Player.Forms.Form1
-                 Assert.Equal({"one", "two"}, main.ListBox1.Items.Cast(Of String))
-                 Assert.Equal({one, two}, main.Listbox3.Items.Cast(Of String))
-                 Assert.Equal(one, main.AxWindowsMediaPlayer1.URL)
+                 AssertQueue({"one", "two"}, {one, two})
              End Sub)
     End Sub
 
