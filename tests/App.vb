@@ -18,7 +18,7 @@ Public Module App
         If Not Home.EndsWith("WindowsMediaPlayerPlus.Tests") Then Throw New InvalidOperationException("HOME must be the tests' own (test.runsettings)")
         If Directory.Exists(Home) Then Directory.Delete(Home, True)
         Directory.CreateDirectory(Home)
-        Dim program As New Thread(Sub() Global.Windows_Media_Player_Plus.My.MyApplication.Main(New String() {}))
+        Dim program As New Thread(Sub() Player.MyApplication.Main(New String() {}))
         program.SetApartmentState(ApartmentState.STA)
         program.IsBackground = True
         program.Start()
@@ -41,7 +41,7 @@ Public Module App
 
     ''' <summary>The main window's queue holds these titles and files, and the player has the first.</summary>
     Public Sub AssertQueue(ByVal titles As String(), ByVal files As String())
-        Dim main = Global.Windows_Media_Player_Plus.My.Forms.Form1
+        Dim main = Player.Forms.Form1
         Assert.Equal(titles, main.ListBox1.Items.Cast(Of String))
         Assert.Equal(files, main.Listbox3.Items.Cast(Of String))
         Assert.Equal(files(0), main.AxWindowsMediaPlayer1.URL)
