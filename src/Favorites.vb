@@ -74,8 +74,9 @@ Public Class Favorites
                 Else
                     Dim x As String = "explorer.exe"
                     ' The path comes from SubItems(2), the Location column; /select makes Explorer
-                    ' open the folder with the file highlighted.
-                    Dim y As String = "/e, /select," & lvitem.SubItems(2).Text.ToString
+                    ' open the folder with the file highlighted. The path is quoted so commas and
+                    ' spaces in it survive.
+                    Dim y As String = "/e, /select,""" & lvitem.SubItems(2).Text.ToString & """"
                     Process.Start(x, y)
                 End If
             Next

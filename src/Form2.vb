@@ -338,11 +338,11 @@ Public Class Form2
         ' IsSelected checks below act on the node the menu was opened for.
         TreeView1.SelectedNode = mySelectedNode
         Dim strName As String = InputBox("Please enter new name", "Rename", "New Name")
-        ' InputBox returns an empty string both for Cancel and for blank input, so either one
-        ' renames the list to "New Name" instead of leaving it unchanged.
+        ' InputBox returns an empty string both for Cancel and for blank input; either one leaves
+        ' the list as it is.
         If Not strName = "" Then
         Else
-            strName = "New Name"
+            Exit Sub
         End If
         ' The name is kept in My.Settings so Form2_Load can show it again. Only the tree text
         ' changes; the folder keeps its numbered name.
@@ -676,6 +676,11 @@ Public Class Form2
     ''' </summary>
     Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         TreeView1.Nodes.Clear()
+        ' The rebuilt tree has no list selected, so the view is emptied and drops are blocked as
+        ' for a root.
+        lstFiles.Items.Clear()
+        lstFiles.AllowDrop = False
+        Label2.Text = lstFiles.Items.Count
         TreeView1.Nodes.Add("Music Playlist", "Music Playlist", 0, 0).Name = ("Node0")
         TreeView1.Nodes.Add("Music On Go", "Music On Go", 1, 1).Name = ("Node1")
         TreeView1.Nodes.Add("Videos", "Videos", 2, 2).Name = ("Node2")

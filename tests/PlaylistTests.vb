@@ -165,13 +165,13 @@ Public Class PlaylistTests
     End Sub
 
     <Fact>
-    Public Sub RenameCancelledGivesNewName()
+    Public Sub RenameCancelledKeepsTheName()
         OnUi(Sub()
                  Dim form = OpenPlaylist()
                  form.ToolStripButton1.PerformClick()
                  Rename(form, form.TreeView1.Nodes(0).Nodes(0), "Ignored", "Cancel")
-                 Assert.Equal("New Name", form.TreeView1.Nodes(0).Nodes(0).Text)
-                 Assert.Equal("New Name", Player.Settings.playlist1)
+                 Assert.Equal("Playlist1", form.TreeView1.Nodes(0).Nodes(0).Text)
+                 Assert.Equal("playlist1", Player.Settings.playlist1)
              End Sub)
     End Sub
 
@@ -183,8 +183,12 @@ Public Class PlaylistTests
                  form.ToolStripButton1.PerformClick()
                  form.ToolStripButton2.PerformClick()
                  form.ToolStripButton3.PerformClick()
+                 Drop(form, form.TreeView1.Nodes(0).Nodes(1), MediaFile("song.mp3"))
                  Dim box = WithDialog(Sub() form.ToolStripButton4.PerformClick(), Sub(d) ClickButton(d, "Yes"))
                  Assert.Equal("Deleting: Playlist2" & vbCrLf & "Do you want to continue?", Message(box))
+                 ' The list on view went with it: the view is emptied and takes no drop.
+                 Assert.Empty(form.lstFiles.Items)
+                 Assert.False(form.lstFiles.AllowDrop)
                  WithDialog(Sub() form.ToolStripButton5.PerformClick(), Sub(d) ClickButton(d, "Yes"))
                  WithDialog(Sub() form.ToolStripButton6.PerformClick(), Sub(d) ClickButton(d, "Yes"))
                  Assert.Equal({"playlist1"}, form.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
