@@ -72,12 +72,10 @@ Public Class Favorites
                 If Not IO.File.Exists(lvitem.SubItems(2).Text) Then
                     MsgBox("File doesn't exists.", MsgBoxStyle.Exclamation)
                 Else
-                    Dim x As String = "explorer.exe"
                     ' The path comes from SubItems(2), the Location column; /select makes Explorer
                     ' open the folder with the file highlighted. The path is quoted so commas and
                     ' spaces in it survive.
-                    Dim y As String = "/e, /select,""" & lvitem.SubItems(2).Text.ToString & """"
-                    Process.Start(x, y)
+                    Process.Start("explorer.exe", "/e, /select,""" & lvitem.SubItems(2).Text.ToString & """")
                 End If
             Next
         End If

@@ -13,22 +13,11 @@ Public Class Form2
     Dim mylocation As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Windows_Media_Player_Plus\Playlist\"
     Dim mylocation1 As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Windows_Media_Player_Plus\MusicToGo\"
     Dim mylocation2 As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Windows_Media_Player_Plus\Video\"
-    Dim firstexi As Boolean
-    Dim secexi As Boolean
-    Dim thirdexi As Boolean
-    Dim forthexi As Boolean
-    Dim fivexi As Boolean
     ''' <summary>
     ''' Set by the delete buttons while they move the selection in code, so AfterSelect does not
     ''' read files from a folder that is about to be deleted.
     ''' </summary>
     Dim wait As Boolean = False
-    ''' <summary>
-    ''' Never assigned. es and sndr are only passed to Form2_Load, which does not read its
-    ''' arguments.
-    ''' </summary>
-    Dim es As EventArgs
-    Dim sndr As Object
 
     ''' <summary>
     ''' Loads the selected list into lstFiles from two parallel text files: line i of the title file
@@ -43,13 +32,11 @@ Public Class Form2
                     lstFiles.Items.Clear()
                     Dim loc As String = mylocation & "Playlist1\playlist_loc.txt"
                     Dim title As String = mylocation & "Playlist1\playlist_title.txt"
-                    Dim myArray As String() = IO.File.ReadAllLines(title)
-                    Dim myArray1 As String() = IO.File.ReadAllLines(loc)
+                    Dim locLines As String() = IO.File.ReadAllLines(loc)
 
                     Dim locTexts As New IO.StreamReader(loc)
 
                     Dim usedLocText As String
-                    Dim titleTexts As List(Of String) = New List(Of String)
                     Dim titleText As New IO.StreamReader(title)
 
                     Try
@@ -60,9 +47,8 @@ Public Class Form2
                         ' The inner While consumes every title on its first pass, so later passes
                         ' add nothing. With titles but an empty location file, the list stays
                         ' empty.
-                        For Each usedLocText In myArray1
+                        For Each usedLocText In locLines
                             While Not title1 Is Nothing
-                                titleTexts.Add(title1)
                                 Dim item = New ListViewItem(title1)
                                 item.SubItems.Add(usedLocText)
                                 lstFiles.Items.Add(item)
@@ -85,22 +71,19 @@ Public Class Form2
                     lstFiles.Items.Clear()
                     Dim loc As String = mylocation & "Playlist2\playlist_loc.txt"
                     Dim title As String = mylocation & "Playlist2\playlist_title.txt"
-                    Dim myArray As String() = IO.File.ReadAllLines(title)
-                    Dim myArray1 As String() = IO.File.ReadAllLines(loc)
+                    Dim locLines As String() = IO.File.ReadAllLines(loc)
 
                     Dim locTexts As New IO.StreamReader(loc)
 
                     Dim usedLocText As String
-                    Dim titleTexts As List(Of String) = New List(Of String)
                     Dim titleText As New IO.StreamReader(title)
 
                     Try
                         Dim title1 As String = titleText.ReadLine()
                         usedLocText = locTexts.ReadLine()
 
-                        For Each usedLocText In myArray1
+                        For Each usedLocText In locLines
                             While Not title1 Is Nothing
-                                titleTexts.Add(title1)
                                 Dim item = New ListViewItem(title1)
                                 item.SubItems.Add(usedLocText)
                                 lstFiles.Items.Add(item)
@@ -124,22 +107,19 @@ Public Class Form2
                     lstFiles.Items.Clear()
                     Dim loc As String = mylocation & "Playlist3\playlist_loc.txt"
                     Dim title As String = mylocation & "Playlist3\playlist_title.txt"
-                    Dim myArray As String() = IO.File.ReadAllLines(title)
-                    Dim myArray1 As String() = IO.File.ReadAllLines(loc)
+                    Dim locLines As String() = IO.File.ReadAllLines(loc)
 
                     Dim locTexts As New IO.StreamReader(loc)
 
                     Dim usedLocText As String
-                    Dim titleTexts As List(Of String) = New List(Of String)
                     Dim titleText As New IO.StreamReader(title)
 
                     Try
                         Dim title1 As String = titleText.ReadLine()
                         usedLocText = locTexts.ReadLine()
 
-                        For Each usedLocText In myArray1
+                        For Each usedLocText In locLines
                             While Not title1 Is Nothing
-                                titleTexts.Add(title1)
                                 Dim item = New ListViewItem(title1)
                                 item.SubItems.Add(usedLocText)
                                 lstFiles.Items.Add(item)
@@ -163,22 +143,19 @@ Public Class Form2
                     lstFiles.Items.Clear()
                     Dim loc As String = mylocation & "Playlist4\playlist_loc.txt"
                     Dim title As String = mylocation & "Playlist4\playlist_title.txt"
-                    Dim myArray As String() = IO.File.ReadAllLines(title)
-                    Dim myArray1 As String() = IO.File.ReadAllLines(loc)
+                    Dim locLines As String() = IO.File.ReadAllLines(loc)
 
                     Dim locTexts As New IO.StreamReader(loc)
 
                     Dim usedLocText As String
-                    Dim titleTexts As List(Of String) = New List(Of String)
                     Dim titleText As New IO.StreamReader(title)
 
                     Try
                         Dim title1 As String = titleText.ReadLine()
                         usedLocText = locTexts.ReadLine()
 
-                        For Each usedLocText In myArray1
+                        For Each usedLocText In locLines
                             While Not title1 Is Nothing
-                                titleTexts.Add(title1)
                                 Dim item = New ListViewItem(title1)
                                 item.SubItems.Add(usedLocText)
                                 lstFiles.Items.Add(item)
@@ -203,22 +180,19 @@ Public Class Form2
 
                     Dim loc As String = mylocation & "Playlist5\playlist_loc.txt"
                     Dim title As String = mylocation & "Playlist5\playlist_title.txt"
-                    Dim myArray As String() = IO.File.ReadAllLines(title)
-                    Dim myArray1 As String() = IO.File.ReadAllLines(loc)
+                    Dim locLines As String() = IO.File.ReadAllLines(loc)
 
                     Dim locTexts As New IO.StreamReader(loc)
 
                     Dim usedLocText As String
-                    Dim titleTexts As List(Of String) = New List(Of String)
                     Dim titleText As New IO.StreamReader(title)
 
                     Try
                         Dim title1 As String = titleText.ReadLine()
                         usedLocText = locTexts.ReadLine()
 
-                        For Each usedLocText In myArray1
+                        For Each usedLocText In locLines
                             While Not title1 Is Nothing
-                                titleTexts.Add(title1)
                                 Dim item = New ListViewItem(title1)
                                 item.SubItems.Add(usedLocText)
                                 lstFiles.Items.Add(item)
@@ -245,23 +219,20 @@ Public Class Form2
 
                     Dim loc As String = mylocation1 & "MusicToGo1\musicLocation.txt"
                     Dim title As String = mylocation1 & "MusicToGo1\musicTitle.txt"
-                    Dim myArray As String() = IO.File.ReadAllLines(title)
-                    Dim myArray1 As String() = IO.File.ReadAllLines(loc)
+                    Dim locLines As String() = IO.File.ReadAllLines(loc)
 
                     Dim locTexts As New IO.StreamReader(loc)
 
                     Dim usedLocText As String
 
-                    Dim titleTexts As List(Of String) = New List(Of String)
                     Dim titleText As New IO.StreamReader(title)
 
                     Try
                         Dim title1 As String = titleText.ReadLine()
                         usedLocText = locTexts.ReadLine()
 
-                        For Each usedLocText In myArray1
+                        For Each usedLocText In locLines
                             While Not title1 Is Nothing
-                                titleTexts.Add(title1)
                                 Dim item = New ListViewItem(title1)
                                 item.SubItems.Add(usedLocText)
                                 lstFiles.Items.Add(item)
@@ -286,23 +257,20 @@ Public Class Form2
                     lstFiles.Items.Clear()
                     Dim loc As String = mylocation2 & "Video1\videoLocation.txt"
                     Dim title As String = mylocation2 & "Video1\videoTitle.txt"
-                    Dim myArray As String() = IO.File.ReadAllLines(title)
-                    Dim myArray1 As String() = IO.File.ReadAllLines(loc)
+                    Dim locLines As String() = IO.File.ReadAllLines(loc)
 
                     Dim locTexts As New IO.StreamReader(loc)
 
                     Dim usedLocText As String
 
-                    Dim titleTexts As List(Of String) = New List(Of String)
                     Dim titleText As New IO.StreamReader(title)
 
                     Try
                         Dim title1 As String = titleText.ReadLine()
                         usedLocText = locTexts.ReadLine()
 
-                        For Each usedLocText In myArray1
+                        For Each usedLocText In locLines
                             While Not title1 Is Nothing
-                                titleTexts.Add(title1)
                                 Dim item = New ListViewItem(title1)
                                 item.SubItems.Add(usedLocText)
                                 lstFiles.Items.Add(item)
@@ -694,7 +662,6 @@ Public Class Form2
         If countplaylist >= 5 Then
             ToolStripButton1.Enabled = False
         Else
-            Dim counter As Integer = 0
             If System.IO.File.Exists(mylocation & "Playlist1\playlist_title.txt") Then
 
                 TreeView1.Nodes(0).Nodes.Add((My.Settings.playlist1.ToString), (My.Settings.playlist1.ToString), 0, 0)
@@ -922,7 +889,7 @@ Public Class Form2
         If itemremoved Then
             ' Rebuilding recounts the playlists from disk, so the counter used by the add button
             ' drops with the removed folder.
-            Form2_Load(sndr, es)
+            Form2_Load(Nothing, Nothing)
         End If
         wait = False
     End Sub
@@ -949,7 +916,7 @@ Public Class Form2
                 itemremoved = True
             End If
             If itemremoved Then
-                Form2_Load(sndr, es)
+                Form2_Load(Nothing, Nothing)
             End If
         End If
         wait = False
@@ -973,7 +940,7 @@ Public Class Form2
                 itemremoved = True
             End If
             If itemremoved Then
-                Form2_Load(sndr, es)
+                Form2_Load(Nothing, Nothing)
             End If
         End If
         wait = False
@@ -1017,14 +984,9 @@ Public Class Form2
                 If System.IO.File.Exists(item.SubItems(1).Text) = False Then
                     MsgBox("File doesn't exists.", MsgBoxStyle.Exclamation)
                 Else
-                    Dim windowsLocation As String
-
-                    windowsLocation = "explorer.exe"
-                    Dim MyCurrentSettings As String
                     ' The /select switch of explorer.exe opens the containing folder with the file
                     ' highlighted. The path is quoted so spaces in it survive.
-                    MyCurrentSettings = "/e, /select,""" & item.SubItems(1).Text.ToString & """"
-                    System.Diagnostics.Process.Start(windowsLocation, MyCurrentSettings)
+                    System.Diagnostics.Process.Start("explorer.exe", "/e, /select,""" & item.SubItems(1).Text.ToString & """")
                 End If
             Next
         End If

@@ -4,8 +4,6 @@ Public Class Rating
     ''' </summary>
     Dim orginalfile As String
     Dim star1 As Integer
-    Dim es As EventArgs
-    Dim sndr As Object
     Private Sub OK_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
@@ -121,31 +119,31 @@ Public Class Rating
         If star1 = 1 Then
             If Favorites.ListView1.SelectedItems.Count > 0 Then
                 Favorites.ListView1.Columns(0).ListView.SelectedItems(0).Text = "1"
-                Favorites.Favorites_Load(sndr, es)
+                Favorites.Favorites_Load(Nothing, Nothing)
                 Close()
             End If
         ElseIf star1 = 2 Then
             If Favorites.ListView1.SelectedItems.Count > 0 Then
                 Favorites.ListView1.Columns(0).ListView.SelectedItems(0).Text = "2"
-                Favorites.Favorites_Load(sndr, es)
+                Favorites.Favorites_Load(Nothing, Nothing)
                 Close()
             End If
         ElseIf star1 = 3 Then
             If Favorites.ListView1.SelectedItems.Count > 0 Then
                 Favorites.ListView1.Columns(0).ListView.SelectedItems(0).Text = "3"
-                Favorites.Favorites_Load(sndr, es)
+                Favorites.Favorites_Load(Nothing, Nothing)
                 Close()
             End If
         ElseIf star1 = 4 Then
             If Favorites.ListView1.SelectedItems.Count > 0 Then
                 Favorites.ListView1.Columns(0).ListView.SelectedItems(0).Text = "4"
-                Favorites.Favorites_Load(sndr, es)
+                Favorites.Favorites_Load(Nothing, Nothing)
                 Close()
             End If
         ElseIf star1 = 5 Then
             If Favorites.ListView1.SelectedItems.Count > 0 Then
                 Favorites.ListView1.Columns(0).ListView.SelectedItems(0).Text = "5"
-                Favorites.Favorites_Load(sndr, es)
+                Favorites.Favorites_Load(Nothing, Nothing)
                 Close()
 
             End If
