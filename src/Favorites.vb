@@ -22,22 +22,22 @@ Public Class Favorites
     ''' </summary>
     Sub Favorites_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ListView1.SmallImageList = ImageList1
-        For r = 0 To ListView1.Columns(0).ListView.Items.Count - 1
+        For r = 0 To ListView1.Items.Count - 1
 
-            If ListView1.Columns(0).ListView.Items.Item(r).Text = "5" Then
-                ListView1.Columns(0).ListView.Items.Item(r).ImageIndex = 4
+            If ListView1.Items.Item(r).Text = "5" Then
+                ListView1.Items.Item(r).ImageIndex = 4
             End If
-            If ListView1.Columns(0).ListView.Items.Item(r).Text = "4" Then
-                ListView1.Columns(0).ListView.Items.Item(r).ImageIndex = 3
+            If ListView1.Items.Item(r).Text = "4" Then
+                ListView1.Items.Item(r).ImageIndex = 3
             End If
-            If ListView1.Columns(0).ListView.Items.Item(r).Text = "3" Then
-                ListView1.Columns(0).ListView.Items.Item(r).ImageIndex = 2
+            If ListView1.Items.Item(r).Text = "3" Then
+                ListView1.Items.Item(r).ImageIndex = 2
             End If
-            If ListView1.Columns(0).ListView.Items.Item(r).Text = "2" Then
-                ListView1.Columns(0).ListView.Items.Item(r).ImageIndex = 1
+            If ListView1.Items.Item(r).Text = "2" Then
+                ListView1.Items.Item(r).ImageIndex = 1
             End If
-            If ListView1.Columns(0).ListView.Items.Item(r).Text = "1" Then
-                ListView1.Columns(0).ListView.Items.Item(r).ImageIndex = 5
+            If ListView1.Items.Item(r).Text = "1" Then
+                ListView1.Items.Item(r).ImageIndex = 5
             End If
         Next
 
@@ -75,7 +75,7 @@ Public Class Favorites
                     ' The path comes from SubItems(2), the Location column; /select makes Explorer
                     ' open the folder with the file highlighted. The path is quoted so commas and
                     ' spaces in it survive.
-                    Process.Start("explorer.exe", "/e, /select,""" & lvitem.SubItems(2).Text.ToString & """")
+                    Process.Start("explorer.exe", "/e, /select,""" & lvitem.SubItems(2).Text & """")
                 End If
             Next
         End If

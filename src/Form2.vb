@@ -61,7 +61,7 @@ Public Class Form2
 
                     Finally
                         If Not titleText Is Nothing Then
-                            CType(titleText, IDisposable).Dispose()
+                            titleText.Dispose()
                         End If
                     End Try
                 End If
@@ -96,7 +96,7 @@ Public Class Form2
 
                     Finally
                         If Not titleText Is Nothing Then
-                            CType(titleText, IDisposable).Dispose()
+                            titleText.Dispose()
                         End If
                     End Try
                 End If
@@ -132,7 +132,7 @@ Public Class Form2
 
                     Finally
                         If Not titleText Is Nothing Then
-                            CType(titleText, IDisposable).Dispose()
+                            titleText.Dispose()
                         End If
                     End Try
 
@@ -168,7 +168,7 @@ Public Class Form2
 
                     Finally
                         If Not titleText Is Nothing Then
-                            CType(titleText, IDisposable).Dispose()
+                            titleText.Dispose()
                         End If
                     End Try
 
@@ -205,7 +205,7 @@ Public Class Form2
 
                     Finally
                         If Not titleText Is Nothing Then
-                            CType(titleText, IDisposable).Dispose()
+                            titleText.Dispose()
                         End If
                     End Try
 
@@ -245,7 +245,7 @@ Public Class Form2
 
                     Finally
                         If Not titleText Is Nothing Then
-                            CType(titleText, IDisposable).Dispose()
+                            titleText.Dispose()
                         End If
                     End Try
 
@@ -283,7 +283,7 @@ Public Class Form2
 
                     Finally
                         If Not titleText Is Nothing Then
-                            CType(titleText, IDisposable).Dispose()
+                            titleText.Dispose()
                         End If
                     End Try
 
@@ -649,9 +649,9 @@ Public Class Form2
         lstFiles.Items.Clear()
         lstFiles.AllowDrop = False
         Label2.Text = lstFiles.Items.Count
-        TreeView1.Nodes.Add("Music Playlist", "Music Playlist", 0, 0).Name = ("Node0")
-        TreeView1.Nodes.Add("Music On Go", "Music On Go", 1, 1).Name = ("Node1")
-        TreeView1.Nodes.Add("Videos", "Videos", 2, 2).Name = ("Node2")
+        TreeView1.Nodes.Add("Music Playlist", "Music Playlist", 0, 0).Name = "Node0"
+        TreeView1.Nodes.Add("Music On Go", "Music On Go", 1, 1).Name = "Node1"
+        TreeView1.Nodes.Add("Videos", "Videos", 2, 2).Name = "Node2"
         ' Resetting the counters here means the >= checks below always take the Else branch. The
         ' counts are rebuilt from the files that exist.
         countplaylist = 0
@@ -664,31 +664,31 @@ Public Class Form2
         Else
             If System.IO.File.Exists(mylocation & "Playlist1\playlist_title.txt") Then
 
-                TreeView1.Nodes(0).Nodes.Add((My.Settings.playlist1.ToString), (My.Settings.playlist1.ToString), 0, 0)
+                TreeView1.Nodes(0).Nodes.Add(My.Settings.playlist1, My.Settings.playlist1, 0, 0)
                 ToolStripButton1.Enabled = True
                 countplaylist = countplaylist + 1
             End If
             If System.IO.File.Exists(mylocation & "Playlist2\playlist_title.txt") Then
 
-                TreeView1.Nodes(0).Nodes.Add((My.Settings.playlist2.ToString), (My.Settings.playlist2.ToString), 0, 0)
+                TreeView1.Nodes(0).Nodes.Add(My.Settings.playlist2, My.Settings.playlist2, 0, 0)
                 ToolStripButton1.Enabled = True
                 countplaylist = countplaylist + 1
             End If
             If System.IO.File.Exists(mylocation & "Playlist3\playlist_title.txt") Then
 
-                TreeView1.Nodes(0).Nodes.Add((My.Settings.playlist3.ToString), (My.Settings.playlist3.ToString), 0, 0)
+                TreeView1.Nodes(0).Nodes.Add(My.Settings.playlist3, My.Settings.playlist3, 0, 0)
                 ToolStripButton1.Enabled = True
                 countplaylist = countplaylist + 1
             End If
             If System.IO.File.Exists(mylocation & "Playlist4\playlist_title.txt") Then
 
-                TreeView1.Nodes(0).Nodes.Add((My.Settings.playlist4.ToString), (My.Settings.playlist4.ToString), 0, 0)
+                TreeView1.Nodes(0).Nodes.Add(My.Settings.playlist4, My.Settings.playlist4, 0, 0)
                 ToolStripButton1.Enabled = True
                 countplaylist = countplaylist + 1
             End If
             If System.IO.File.Exists(mylocation & "Playlist5\playlist_title.txt") Then
 
-                TreeView1.Nodes(0).Nodes.Add((My.Settings.playlist5.ToString), (My.Settings.playlist5.ToString), 0, 0)
+                TreeView1.Nodes(0).Nodes.Add(My.Settings.playlist5, My.Settings.playlist5, 0, 0)
                 ToolStripButton1.Enabled = True
                 countplaylist = countplaylist + 1
             End If
@@ -702,7 +702,7 @@ Public Class Form2
         Else
             If System.IO.File.Exists(mylocation1 & "MusicToGo1\musicTitle.txt") Then
 
-                TreeView1.Nodes(1).Nodes.Add((My.Settings.musicToGo.ToString), (My.Settings.musicToGo.ToString), 1, 1)
+                TreeView1.Nodes(1).Nodes.Add(My.Settings.musicToGo, My.Settings.musicToGo, 1, 1)
                 ToolStripButton2.Enabled = True
                 countmusictoGo = countmusictoGo + 1
             End If
@@ -714,7 +714,7 @@ Public Class Form2
         Else
             If System.IO.File.Exists(mylocation2 & "Video1\videoTitle.txt") Then
 
-                TreeView1.Nodes(2).Nodes.Add((My.Settings.video.ToString), (My.Settings.video.ToString), 2, 2)
+                TreeView1.Nodes(2).Nodes.Add(My.Settings.video, My.Settings.video, 2, 2)
                 ToolStripButton3.Enabled = True
                 countvideoplaylist = countvideoplaylist + 1
             End If
@@ -986,7 +986,7 @@ Public Class Form2
                 Else
                     ' The /select switch of explorer.exe opens the containing folder with the file
                     ' highlighted. The path is quoted so spaces in it survive.
-                    System.Diagnostics.Process.Start("explorer.exe", "/e, /select,""" & item.SubItems(1).Text.ToString & """")
+                    System.Diagnostics.Process.Start("explorer.exe", "/e, /select,""" & item.SubItems(1).Text & """")
                 End If
             Next
         End If

@@ -24,7 +24,7 @@ Public Class Rating
             If orginalfile.Length > 25 Then
                 Label2.Text = orginalfile.Substring(0, 25) & " ..."
             Else
-                Label2.Text = orginalfile.ToString()
+                Label2.Text = orginalfile
             End If
         Next
     End Sub
@@ -32,7 +32,7 @@ Public Class Rating
     ''' Label3 shows the untruncated name only while the pointer stays on Label2.
     ''' </summary>
     Private Sub Label2_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label2.MouseHover
-        Label3.Text = orginalfile.ToString()
+        Label3.Text = orginalfile
         Label3.Visible = True
     End Sub
 
@@ -118,31 +118,31 @@ Public Class Rating
     Sub SelectRating()
         If star1 = 1 Then
             If Favorites.ListView1.SelectedItems.Count > 0 Then
-                Favorites.ListView1.Columns(0).ListView.SelectedItems(0).Text = "1"
+                Favorites.ListView1.SelectedItems(0).Text = "1"
                 Favorites.Favorites_Load(Nothing, Nothing)
                 Close()
             End If
         ElseIf star1 = 2 Then
             If Favorites.ListView1.SelectedItems.Count > 0 Then
-                Favorites.ListView1.Columns(0).ListView.SelectedItems(0).Text = "2"
+                Favorites.ListView1.SelectedItems(0).Text = "2"
                 Favorites.Favorites_Load(Nothing, Nothing)
                 Close()
             End If
         ElseIf star1 = 3 Then
             If Favorites.ListView1.SelectedItems.Count > 0 Then
-                Favorites.ListView1.Columns(0).ListView.SelectedItems(0).Text = "3"
+                Favorites.ListView1.SelectedItems(0).Text = "3"
                 Favorites.Favorites_Load(Nothing, Nothing)
                 Close()
             End If
         ElseIf star1 = 4 Then
             If Favorites.ListView1.SelectedItems.Count > 0 Then
-                Favorites.ListView1.Columns(0).ListView.SelectedItems(0).Text = "4"
+                Favorites.ListView1.SelectedItems(0).Text = "4"
                 Favorites.Favorites_Load(Nothing, Nothing)
                 Close()
             End If
         ElseIf star1 = 5 Then
             If Favorites.ListView1.SelectedItems.Count > 0 Then
-                Favorites.ListView1.Columns(0).ListView.SelectedItems(0).Text = "5"
+                Favorites.ListView1.SelectedItems(0).Text = "5"
                 Favorites.Favorites_Load(Nothing, Nothing)
                 Close()
 
