@@ -1,6 +1,6 @@
 Public NotInheritable Class About
 
-    Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub About_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Set the title of the form.
         Dim applicationTitle As String
         ' An empty or missing Title falls back to the assembly name, so the caption is never just

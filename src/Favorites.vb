@@ -4,14 +4,14 @@ Public Class Favorites
 
     Private Sub ListView1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListView1.KeyDown
         If e.KeyCode = Keys.Delete Then
-            DeleteItem1()
+            DeleteItem()
         End If
 
     End Sub
 
 
     Private Sub ListView1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseDoubleClick
-        playselected1()
+        playselected()
 
     End Sub
 
@@ -48,7 +48,7 @@ Public Class Favorites
     ''' MultiSelect is False in the designer, so at most one row is selected and SelectedItems(0) is
     ''' the row named in the prompt.
     ''' </summary>
-    Sub DeleteItem1()
+    Sub DeleteItem()
         If ListView1.SelectedItems.Count > 0 Then
             For Each lvitem As ListViewItem In ListView1.SelectedItems
                 Dim iResult As DialogResult = MessageBox.Show("Deleting: " & lvitem.SubItems(1).Text & vbNewLine & "Are you sure?", "Deleting", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
@@ -60,7 +60,7 @@ Public Class Favorites
     End Sub
 
     Private Sub DeleteSelectedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteSelectedToolStripMenuItem.Click
-        DeleteItem1()
+        DeleteItem()
 
 
     End Sub
@@ -84,14 +84,14 @@ Public Class Favorites
 
     Private Sub PlaySelectedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PlaySelectedToolStripMenuItem.Click
 
-        playselected1()
+        playselected()
 
 
     End Sub
     ''' <summary>
     ''' Each existing file replaces the player's URL, so only the last one stays loaded.
     ''' </summary>
-    Sub playselected1()
+    Sub playselected()
         For Each lvitem As ListViewItem In ListView1.SelectedItems
             If Not IO.File.Exists(lvitem.SubItems(2).Text) Then
                 MsgBox("File doesn't exists.", MsgBoxStyle.Exclamation, "Favorites")

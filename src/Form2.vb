@@ -365,15 +365,15 @@ Public Class Form2
         End If
     End Sub
 
-    Private Sub ListView1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstFiles.DragDrop
+    Private Sub lstFiles_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstFiles.DragDrop
         ' The key is the parent index followed by the child index. For example, the third music
         ' playlist gives "0" & "2" = "02" and the video list gives "20". Root nodes have no
         ' Parent, so this line relies on AfterSelect turning AllowDrop off whenever a root is
         ' selected.
-        Dim test As String = TreeView1.SelectedNode.Parent.Index & TreeView1.SelectedNode.Index
+        Dim nodeKey As String = TreeView1.SelectedNode.Parent.Index & TreeView1.SelectedNode.Index
         If Not TreeView1.Nodes(0).IsSelected And Not TreeView1.Nodes(1).IsSelected And Not TreeView1.Nodes(2).IsSelected Then
 
-            If test = "20" Then
+            If nodeKey = "20" Then
                 If e.Data.GetDataPresent(DataFormats.FileDrop) Then
                     ' Declare a variable that will store the value of the dragged files data.
                     Dim MyFiles() As String
@@ -404,7 +404,7 @@ Public Class Form2
             ' Parent.Index is an Integer compared against "0" through implicit conversion. This
             ' branch takes the music-to-go list and every music playlist, while the video list
             ' ("20") fails both tests.
-            If test = "10" Or TreeView1.SelectedNode.Parent.Index = "0" Then
+            If nodeKey = "10" Or TreeView1.SelectedNode.Parent.Index = "0" Then
                 If e.Data.GetDataPresent(DataFormats.FileDrop) Then
                     ' Declare a variable that will store the value of the dragged files data.
                     Dim MyFiles() As String
@@ -435,7 +435,7 @@ Public Class Form2
     ''' Accepts only file drops. Extension filtering happens in DragDrop, so unsupported files still
     ''' show the copy cursor.
     ''' </summary>
-    Private Sub ListView1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstFiles.DragEnter
+    Private Sub lstFiles_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstFiles.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.Copy
         Else
@@ -556,8 +556,8 @@ Public Class Form2
     ''' a root.
     ''' </summary>
     Public Sub save()
-        Dim test As String = TreeView1.SelectedNode.Parent.Index & TreeView1.SelectedNode.Index
-        If test = "00" Then
+        Dim nodeKey As String = TreeView1.SelectedNode.Parent.Index & TreeView1.SelectedNode.Index
+        If nodeKey = "00" Then
             Dim fname As String
             fname = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Windows_Media_Player_Plus\Playlist\"
             Dim sw As New System.IO.StreamWriter(fname + "Playlist1\playlist_title.txt", False)
@@ -568,7 +568,7 @@ Public Class Form2
             Next item
             sw.Close()
             sw1.Close()
-        ElseIf test = "01" Then
+        ElseIf nodeKey = "01" Then
             Dim fname As String
             fname = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Windows_Media_Player_Plus\Playlist\"
             Dim sw As New System.IO.StreamWriter(fname + "Playlist2\playlist_title.txt", False)
@@ -579,7 +579,7 @@ Public Class Form2
             Next item
             sw.Close()
             sw1.Close()
-        ElseIf test = "02" Then
+        ElseIf nodeKey = "02" Then
             Dim fname As String
             fname = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Windows_Media_Player_Plus\Playlist\"
             Dim sw As New System.IO.StreamWriter(fname + "Playlist3\playlist_title.txt", False)
@@ -590,7 +590,7 @@ Public Class Form2
             Next item
             sw.Close()
             sw1.Close()
-        ElseIf test = "03" Then
+        ElseIf nodeKey = "03" Then
             Dim fname As String
             fname = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Windows_Media_Player_Plus\Playlist\"
             Dim sw As New System.IO.StreamWriter(fname + "Playlist4\playlist_title.txt", False)
@@ -601,7 +601,7 @@ Public Class Form2
             Next item
             sw.Close()
             sw1.Close()
-        ElseIf test = "04" Then
+        ElseIf nodeKey = "04" Then
             Dim fname As String
             fname = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Windows_Media_Player_Plus\Playlist\"
             Dim sw As New System.IO.StreamWriter(fname + "Playlist5\playlist_title.txt", False)
@@ -612,7 +612,7 @@ Public Class Form2
             Next item
             sw.Close()
             sw1.Close()
-        ElseIf test = "10" Then
+        ElseIf nodeKey = "10" Then
             Dim fname As String
             fname = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Windows_Media_Player_Plus\MusicToGo\"
             Dim sw As New System.IO.StreamWriter(fname + "MusicToGo1\musicTitle.txt", False)
@@ -623,7 +623,7 @@ Public Class Form2
             Next item
             sw.Close()
             sw1.Close()
-        ElseIf test = "20" Then
+        ElseIf nodeKey = "20" Then
             Dim fname As String
             fname = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Windows_Media_Player_Plus\Video\"
             Dim sw As New System.IO.StreamWriter(fname + "Video1\videoTitle.txt", False)

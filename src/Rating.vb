@@ -3,7 +3,7 @@ Public Class Rating
     ''' Holds the full name behind the shortened Label2 text.
     ''' </summary>
     Dim orginalfile As String
-    Dim star1 As Integer
+    Dim stars As Integer
     Private Sub OK_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
@@ -43,7 +43,7 @@ Public Class Rating
     ''' <summary>
     ''' Restores all five small stars, so leaving any star clears the whole highlighted row.
     ''' </summary>
-    Sub leaveMe1()
+    Sub resetStars()
         Button1.Image = My.Resources.Star_32
         Button2.Image = My.Resources.Star_32
         Button3.Image = My.Resources.Star_32
@@ -55,7 +55,7 @@ Public Class Rating
     End Sub
 
     Private Sub Button2_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.MouseLeave
-        leaveMe1()
+        resetStars()
     End Sub
 
     ''' <summary>
@@ -67,7 +67,7 @@ Public Class Rating
     End Sub
 
     Private Sub Button1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.MouseLeave
-        leaveMe1()
+        resetStars()
     End Sub
 
     Private Sub Button3_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.MouseHover
@@ -77,7 +77,7 @@ Public Class Rating
     End Sub
 
     Private Sub Button3_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.MouseLeave
-        leaveMe1()
+        resetStars()
     End Sub
 
     Private Sub Button4_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button4.MouseHover
@@ -88,7 +88,7 @@ Public Class Rating
     End Sub
 
     Private Sub Button4_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button4.MouseLeave
-        leaveMe1()
+        resetStars()
     End Sub
 
     Private Sub Button5_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button5.MouseHover
@@ -101,46 +101,46 @@ Public Class Rating
     End Sub
 
     Private Sub Button5_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button5.MouseLeave
-        leaveMe1()
+        resetStars()
     End Sub
     ''' <summary>
     ''' Button2 is the leftmost star, so it sets a rating of 1, while Button1 sets 2.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        star1 = 1
+        stars = 1
         SelectRating()
     End Sub
     ''' <summary>
-    ''' Only the first selected item is rated: star1 is written as its column 0 text, then Favorites
-    ''' is reloaded and the dialog closes. With nothing selected, or star1 outside 1 to 5, nothing
+    ''' Only the first selected item is rated: stars is written as its column 0 text, then Favorites
+    ''' is reloaded and the dialog closes. With nothing selected, or stars outside 1 to 5, nothing
     ''' changes and the dialog stays open.
     ''' </summary>
     Sub SelectRating()
-        If star1 = 1 Then
+        If stars = 1 Then
             If Favorites.ListView1.SelectedItems.Count > 0 Then
                 Favorites.ListView1.SelectedItems(0).Text = "1"
                 Favorites.Favorites_Load(Nothing, Nothing)
                 Close()
             End If
-        ElseIf star1 = 2 Then
+        ElseIf stars = 2 Then
             If Favorites.ListView1.SelectedItems.Count > 0 Then
                 Favorites.ListView1.SelectedItems(0).Text = "2"
                 Favorites.Favorites_Load(Nothing, Nothing)
                 Close()
             End If
-        ElseIf star1 = 3 Then
+        ElseIf stars = 3 Then
             If Favorites.ListView1.SelectedItems.Count > 0 Then
                 Favorites.ListView1.SelectedItems(0).Text = "3"
                 Favorites.Favorites_Load(Nothing, Nothing)
                 Close()
             End If
-        ElseIf star1 = 4 Then
+        ElseIf stars = 4 Then
             If Favorites.ListView1.SelectedItems.Count > 0 Then
                 Favorites.ListView1.SelectedItems(0).Text = "4"
                 Favorites.Favorites_Load(Nothing, Nothing)
                 Close()
             End If
-        ElseIf star1 = 5 Then
+        ElseIf stars = 5 Then
             If Favorites.ListView1.SelectedItems.Count > 0 Then
                 Favorites.ListView1.SelectedItems(0).Text = "5"
                 Favorites.Favorites_Load(Nothing, Nothing)
@@ -150,23 +150,23 @@ Public Class Rating
         End If
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        star1 = 2
+        stars = 2
         SelectRating()
 
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        star1 = 3
+        stars = 3
         SelectRating()
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        star1 = 4
+        stars = 4
         SelectRating()
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        star1 = 5
+        stars = 5
         SelectRating()
     End Sub
 End Class
