@@ -308,8 +308,7 @@ Public Class Form2
         Dim strName As String = InputBox("Please enter new name", "Rename", "New Name")
         ' InputBox returns an empty string both for Cancel and for blank input; either one leaves
         ' the list as it is.
-        If Not strName = "" Then
-        Else
+        If strName = "" Then
             Exit Sub
         End If
         ' The name is kept in My.Settings so Form2_Load can show it again. Only the tree text
